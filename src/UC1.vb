@@ -110,7 +110,7 @@ ErrorHandler:
         YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxResult.Ok, "RandomQuotes.UserControl_Show")
     End Sub
 
-    Private Sub UserControl_Terminate()
+    Private Sub UserControl_Terminate() Handles MyBase.Disposed
         m_helpTexts = Nothing
         m_host = Nothing
     End Sub
@@ -275,11 +275,11 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub Label4_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label4_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label4.MouseMove
         HandleMouseMove(Label4.Name)
     End Sub
 
-    Private Sub Label2_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label2_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label2.MouseMove
         HandleMouseMove(Label2.Name)
     End Sub
 
@@ -287,19 +287,19 @@ ErrorHandler:
         HandleMouseMove(chkToolbarButtonWanted.Name)
     End Sub
 
-    Private Sub cmdBrowse_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub cmdBrowse_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles cmdBrowse.MouseMove
         HandleMouseMove(cmdBrowse.Name)
     End Sub
 
-    Private Sub txtQuotesFile_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtQuotesFile_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtQuotesFile.MouseMove
         HandleMouseMove(txtQuotesFile.Name)
     End Sub
 
-    Private Sub Label1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseMove
         HandleMouseMove(Label1.Name)
     End Sub
 
-    Private Sub Label5_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label5_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label5.MouseMove
         HandleMouseMove(Label5.Name)
     End Sub
 
