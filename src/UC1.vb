@@ -164,7 +164,7 @@ ErrorHandler:
 
 
         ' Cleared whether or not the file was accepted.
-        m_isDirty = 0
+        m_isDirty = False
 
     End Sub
 
@@ -204,7 +204,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, "RandomQuotes.LoadValues")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, "RandomQuotes.LoadValues")
 
     End Sub
 
