@@ -65,9 +65,7 @@ ErrorHandler:
         ' Names typed in the dialog must exist, so only existing files reach the text box.
         OpenFileDialog1.CheckFileExists = True
 
-        Dim diagRes As DialogResult = OpenFileDialog1.ShowDialog()
-
-        If diagRes = Windows.Forms.DialogResult.OK Then
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Setting Text also raises TextChanged, so SetDirty runs twice here. A second call
             ' changes nothing.
             Me.txtQuotesFile.Text = OpenFileDialog1.FileName
@@ -154,7 +152,7 @@ ErrorHandler:
             SaveSetting(YSUtil_GetAppTitle, m_section, "QuotesFile", txtQuotesFile.Text)
             ' Any apply with an existing file restarts the rotation at 1, even when the path is
             ' unchanged.
-            SaveSetting(YSUtil_GetAppTitle, m_section, "QuotesIndex", CStr(1))
+            SaveSetting(YSUtil_GetAppTitle, m_section, "QuotesIndex", "1")
 
         Else
 
@@ -184,7 +182,7 @@ ErrorHandler:
 
             SaveSetting(YSUtil_GetAppTitle, m_section, "ScanningEnabled", "0")
             SaveSetting(YSUtil_GetAppTitle, m_section, "ToolbarButtonWanted", "1")
-            SaveSetting(YSUtil_GetAppTitle, m_section, "QuotesIndex", CStr(1))
+            SaveSetting(YSUtil_GetAppTitle, m_section, "QuotesIndex", "1")
             quotesFilePath = My.Application.Info.DirectoryPath & "\quotes.txt"
             SaveSetting(YSUtil_GetAppTitle, m_section, "QuotesFile", quotesFilePath)
 
