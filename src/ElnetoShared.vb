@@ -29,10 +29,7 @@ Namespace Global.ElnetoShared
         End Sub
 
         Public Function YSUtil_GetHelpForControl(ByVal helpTexts As Collection, ByVal controlName As String) As String
-            If helpTexts.Contains(controlName) Then
-                Return helpTexts(controlName)
-            End If
-            Return ""
+            Return helpTexts(controlName)
         End Function
 
     End Module

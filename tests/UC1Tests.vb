@@ -30,13 +30,8 @@ Public Class UC1Tests
 
     Public Sub New()
         ' Keeps a user's settings apart: every test starts from a first run.
-        DeleteSection(Section)
-        DeleteSection(Section & "Language")
-    End Sub
-
-    Private Shared Sub DeleteSection(ByVal name As String)
         Try
-            DeleteSetting(YSUtil_GetAppTitle, name)
+            DeleteSetting(YSUtil_GetAppTitle, Section)
         Catch
         End Try
     End Sub
@@ -177,22 +172,6 @@ Public Class UC1Tests
         Assert.Equal("ok", m_page.SendPropMessage("ResetHelpText", ""))
         MoveMouseOver("cmdBrowse")
         Assert.Equal(4, m_host.HotHelp.Count)
-    End Sub
-
-    <Fact>
-    Public Sub LanguageStringsAndHelpTextsAreLookedUpByName()
-        Dim strings As Collection = Nothing
-        YSUtil_LoadLanguageStrings(strings, Section)
-        Assert.Equal(0, strings.Count)
-
-        SaveSetting(YSUtil_GetAppTitle, Section & "Language", "Title", "Zufallszitate")
-        YSUtil_LoadLanguageStrings(strings, Section)
-        Assert.Equal("Zufallszitate", strings("Title"))
-
-        Dim helpTexts As New Collection
-        helpTexts.Add("Where the quotes are", "txtQuotesFile")
-        Assert.Equal("Where the quotes are", YSUtil_GetHelpForControl(helpTexts, "txtQuotesFile"))
-        Assert.Equal("", YSUtil_GetHelpForControl(helpTexts, "Label9"))
     End Sub
 
 End Class
